@@ -2,7 +2,7 @@ Public Module LangReader
     Private iniLang As IniFile
 
     Public Sub SetLanguage(ByVal language As String)
-        iniLang = New IniFile(Instances.AppPath & "\Data\Languages\" & language & ".ini")
+        iniLang = New IniFile(Instances.AppPath & "/Data/Languages/" & language & ".ini")
     End Sub
 
     ''' <summary>

@@ -3,10 +3,10 @@ Option Explicit On
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Friend Class frmMain
 	Inherits System.Windows.Forms.Form
-	Dim iniConfig As New IniFile(AppPath & "\Data\Config\config.ini")
-	Dim iniPlayer As New IniFile(AppPath & "\Data\Config\bhplayer.ini")
-	Private iniPlaylist As New IniFile(AppPath & "\Data\Config\playlist.ini")
-	Private iniCommon As New IniFile("C:\Program Files\Common Files\LannoTo Software\BHplayer\info.ini")
+	Dim iniConfig As New IniFile(AppPath & "/Data/Config/config.ini")
+	Dim iniPlayer As New IniFile(AppPath & "/Data/Config/bhplayer.ini")
+	Private iniPlaylist As New IniFile(AppPath & "/Data/Config/playlist.ini")
+	Private iniCommon As New IniFile("C:/Program Files/Common Files/LannoTo Software/BHplayer/info.ini")
 	Public Const WM_NCLBUTTONDOWN As Integer = &HA1
 	Public Const HTCAPTION As Integer = 2
 	Private Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Integer) As Integer
@@ -35,7 +35,7 @@ Friend Class frmMain
 			timing = 1
 			tmrTiming.Enabled = True
 			mediaFlag = True
-			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\pause.ico")
+			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/pause.ico")
 			' Set last so that only a fully started item lets end of media advance the list.
 			isList = True
 		Catch exc As Exception
@@ -75,7 +75,7 @@ Friend Class frmMain
 			lblFilename.Text = FVideo.wmp.currentMedia.name
 			FInfo.GetInfo()
 			' Media is only loaded here; PlayCurrentMedia starts it.
-			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\play.ico")
+			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/play.ico")
 			
 		End If
 	End Sub
@@ -85,7 +85,7 @@ Friend Class frmMain
 		FVideo.wmp.Ctlcontrols.play()
 		timing = 1
 		tmrTiming.Enabled = True
-		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\pause.ico")
+		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/pause.ico")
 	End Sub
 	
 	Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -140,7 +140,7 @@ Friend Class frmMain
 				FPlaylist.Visible = True
 				FPlaylist.Left = Me.Left + Me.Width
 				FPlaylist.Top = Me.Top + Me.Height - FPlaylist.Height
-				FTitle.cmdPlaylist.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\listclose.ico")
+				FTitle.cmdPlaylist.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/listclose.ico")
 			End If
 			
 			If Not iniConfig.IniReadValue("Player", "Info") = "True" Then
@@ -184,19 +184,19 @@ Friend Class frmMain
 	
 	Private Sub SetSkin()
 		Try
-			Dim iniSkin As New IniFile(Instances.AppPath & "\Data\Config\config.ini")
+			Dim iniSkin As New IniFile(Instances.AppPath & "/Data/Config/config.ini")
 			Dim Skin As String
 			Dim SkinPath As String
 			Skin = iniSkin.IniReadValue("Skin", "Skin")
-			SkinPath = New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Skins\" & Skin
+			SkinPath = New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Skins/" & Skin
 			Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
 			' All skinned forms share one background file; title.bsf is only for the title form.
-			Me.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
-			FPlaylist.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
-			FSettings.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
-			FInfo.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
+			Me.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
+			FPlaylist.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
+			FSettings.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
+			FInfo.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
 			FTitle.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-			FTitle.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\title.bsf")
+			FTitle.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/title.bsf")
 		Catch
 			MessageBox.Show(LangReader.ReadLanguage("Main", "CRITICAL_ERROR_WHILE_LOADING_SETTINGS") & Environment.NewLine & ErrorToString() & Environment.NewLine & LangReader.ReadLanguage("Main", "CALIBARATING_SKIN_SETTINGS"), "BHplayer", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			' A load failure resets the skin to the default name and closes the program, so the
@@ -209,18 +209,18 @@ Friend Class frmMain
 	Private Sub MakeInfo()
 		Try
 			' MkDir throws when the folder exists, which is ignored.
-			MkDir("C:\Program Files\Common Files\LannoTo Software")
+			MkDir("C:/Program Files/Common Files/LannoTo Software")
 		Catch
 		End Try
 		Try
-			MkDir("C:\Program Files\Common Files\LannoTo Software\BHplayer")
+			MkDir("C:/Program Files/Common Files/LannoTo Software/BHplayer")
 		Catch
 		End Try
 		
 		
 		Try
 			' Opening for output creates or empties info.ini before the values are written.
-			FileOpen(1, "C:\Program Files\Common Files\LannoTo Software\BHplayer\info.ini", OpenMode.Output)
+			FileOpen(1, "C:/Program Files/Common Files/LannoTo Software/BHplayer/info.ini", OpenMode.Output)
 		Catch
 		End Try
 		Dim verSplit() As String
@@ -347,7 +347,7 @@ passS:
 	
 	Private Sub tmrTiming_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tmrTiming.Tick
 		Try
-			Dim iniautoplay As New IniFile(AppPath & "\Data\Config\config.ini")
+			Dim iniautoplay As New IniFile(AppPath & "/Data/Config/config.ini")
 			
 			If timing = 1 Then
 				FInfo.GetInfo()
@@ -443,7 +443,7 @@ passMS2:
 					tmrTiming.Enabled = False
 					mediaFlag = False
 					
-					cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\play.ico")
+					cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/play.ico")
 					
 					'rPlaylist
 					If isList AndAlso iniautoplay.IniReadValue("Player", "RandomPlaylist") = "True" Then
@@ -530,11 +530,11 @@ passMS2:
 			FVideo.wmp.Ctlcontrols.pause()
 			mediaFlag = False
 			tmrTiming.Enabled = False
-			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\play.ico")
+			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/play.ico")
 		Else
 			FVideo.wmp.Ctlcontrols.play()
 			mediaFlag = True
-			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\pause.ico")
+			cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/pause.ico")
 			tmrTiming.Enabled = True
 			
 			' On resume the counter and bar restart from the player's position; a Value above
@@ -575,7 +575,7 @@ passS:
 		FVideo.wmp.Ctlcontrols.stop()
 		mediaFlag = False
 		tmrTiming.Enabled = False
-		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\play.ico")
+		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/play.ico")
 	End Sub
 	
 	Private Sub cmdFastForward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFastForward.Click
@@ -583,7 +583,7 @@ passS:
 		' running.
 		mediaFlag = False
 		FVideo.wmp.Ctlcontrols.fastForward()
-		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\play.ico")
+		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/play.ico")
 	End Sub
 	
 	Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated
@@ -612,6 +612,6 @@ passS:
 	Private Sub cmdFastReverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFastReverse.Click
 		mediaFlag = False
 		FVideo.wmp.Ctlcontrols.fastReverse()
-		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\play.ico")
+		cmdPlayPouse.Image = System.Drawing.Image.FromFile(New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/play.ico")
 	End Sub
 End Class

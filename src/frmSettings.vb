@@ -80,20 +80,20 @@ Friend Class frmSettings
         Try
             Dim SkinName As String
             Dim SkinPath As String
-            Dim settingsFile As New IniFile(AppPath & "\Data\Config\config.ini")
+            Dim settingsFile As New IniFile(AppPath & "/Data/Config/config.ini")
 
             SkinName = settingsFile.IniReadValue("Skin", "Skin")
-            SkinPath = (New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).Info.DirectoryPath & "\Data\Skins\" & SkinName
+            SkinPath = (New Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).Info.DirectoryPath & "/Data/Skins/" & SkinName
 
             FMain.BackgroundImageLayout = ImageLayout.None
 
-            FMain.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
-            FPlaylist.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
-            Me.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
-            FInfo.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\bhplayer.bsf")
+            FMain.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
+            FPlaylist.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
+            Me.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
+            FInfo.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/bhplayer.bsf")
 
             FTitle.BackgroundImageLayout = ImageLayout.None
-            FTitle.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "\title.bsf")
+            FTitle.BackgroundImage = System.Drawing.Image.FromFile(SkinPath & "/title.bsf")
             
         Catch ex As Exception
             ' On any load error the skin is reset to BHplayer in config.ini and the program ends
@@ -120,7 +120,7 @@ Friend Class frmSettings
         Dim CurrentSkin As String
         Dim ItemIndex As Integer
         ' This local hides the field of the same name; both open the same config.ini.
-        Dim iniConfig As New IniFile(AppPath & "\Data\Config\config.ini")
+        Dim iniConfig As New IniFile(AppPath & "/Data/Config/config.ini")
 
 
         lblSettings.Text = ReadLanguage("Settings", "SETTINGS")
@@ -137,7 +137,7 @@ Friend Class frmSettings
         ItemIndex = 0
 
         ' File number 1 must be closed before it is reused for the language list.
-        FileOpen(1, BHplayer.AppPath & "\Data\Skins\skins.lst", OpenMode.Input)
+        FileOpen(1, BHplayer.AppPath & "/Data/Skins/skins.lst", OpenMode.Input)
 
             While Not EOF(1)
                 CurrentSkin = LineInput(1)
@@ -154,7 +154,7 @@ Friend Class frmSettings
 
         DefaultLanguage = iniConfig.IniReadValue("Player", "Language")
 
-        FileOpen(1, BHplayer.AppPath & "\Data\Languages\langs.lst", OpenMode.Input)
+        FileOpen(1, BHplayer.AppPath & "/Data/Languages/langs.lst", OpenMode.Input)
 
             While Not EOF(1)
                 ' CurrentSkin is reused here to hold language names.
@@ -169,5 +169,5 @@ Friend Class frmSettings
         lstLangs.SelectedIndex = ItemIndex
     End Sub
 
-    Private iniConfig As New IniFile(AppPath & "\Data\Config\config.ini")
+    Private iniConfig As New IniFile(AppPath & "/Data/Config/config.ini")
 End Class

@@ -7,9 +7,9 @@ Friend Class frmTitle
     Inherits System.Windows.Forms.Form
 
     'INI files
-    Dim iniConfig As New IniFile(AppPath & "\Data\Config\config.ini")
-    Dim iniPlayer As New IniFile(AppPath & "\Data\Config\bhplayer.ini")
-    Dim iniPlaylist As New IniFile(AppPath & "\Data\Config\playlist.ini")
+    Dim iniConfig As New IniFile(AppPath & "/Data/Config/config.ini")
+    Dim iniPlayer As New IniFile(AppPath & "/Data/Config/bhplayer.ini")
+    Dim iniPlaylist As New IniFile(AppPath & "/Data/Config/playlist.ini")
 
     Private Sub cmdAbout_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
         FAbout.ShowDialog()
@@ -35,7 +35,7 @@ Friend Class frmTitle
     End Sub
 
     Private Sub cmdHelp_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
-        LaunchApp(New ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Help\Help.pdf")
+        LaunchApp(New ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Help/Help.pdf")
     End Sub
 
     Private Sub cmdInfo_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
@@ -57,14 +57,14 @@ Friend Class frmTitle
             FPlaylist.Visible = False
             iniConfig.IniWriteValue("Player", "Playlist", "False")
             ' The icon shows what the next click will do: open when hidden, close when shown.
-            cmdPlaylist.Image = Image.FromFile(New ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\listopen.ico")
+            cmdPlaylist.Image = Image.FromFile(New ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/listopen.ico")
         Else
             FPlaylist.Visible = True
             ' Docks to the right edge of FMain, bottom edges aligned.
             FPlaylist.Left = FMain.Left + FMain.Width
             FPlaylist.Top = FMain.Top + FMain.Height - FPlaylist.Height
             iniConfig.IniWriteValue("Player", "Playlist", "True")
-            cmdPlaylist.Image = Image.FromFile(New ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "\Data\Buttons\listclose.ico")
+            cmdPlaylist.Image = Image.FromFile(New ApplicationServices.WindowsFormsApplicationBase().Info.DirectoryPath & "/Data/Buttons/listclose.ico")
         End If
     End Sub
 
