@@ -76,8 +76,9 @@ Friend Class frmTitle
     Public Sub LaunchApp(ByVal URL As String)
         Dim lResult As String
 
-        ' A null operation runs the file's default verb; 1 shows the window normally.
-        lResult = ShellExecute(0, vbNullString, URL, vbNullString, vbNullString, 1).ToString()
+        ' An empty operation runs the file's default verb; 1 shows the window normally. Empty
+        ' strings, not null ones, since Mono's marshalling of a null String argument throws.
+        lResult = ShellExecute(0, "", URL, "", "", 1).ToString()
     End Sub
 
     Private Sub cmdScreen_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)

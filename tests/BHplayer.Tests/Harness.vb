@@ -67,8 +67,33 @@ Friend Module Harness
         Instances.AppPath = folder
         Environment.CurrentDirectory = folder
         Dim main As New frmMain
+        Dim watchdog As New Timer With {.Interval = 1000}
+        AddHandler watchdog.Tick, AddressOf CloseUnexpectedDialogs
+        AddHandler main.Disposed, Sub() watchdog.Dispose()
+        watchdog.Start()
         main.Show()
         Pump(100)
+        Return main
+    End Function
+
+    Private inDialog As Boolean
+
+    ''' <summary>
+    ''' An error box that no step expects would wait for a click for ever: it is closed, and the
+    ''' test's own checks then fail.
+    ''' </summary>
+    Private Sub CloseUnexpectedDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        If inDialog Then Return
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+            dialog.Close()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens the file with the Browse button's dialog.
+    ''' </summary>
+    Friend Function Browse(ByVal main As frmMain, ByVal file As String) As frmMain
+        Answering(Sub() main.cmdBrowse.PerformClick(), Choose(file))
         Return main
     End Function
 
@@ -95,7 +120,12 @@ Friend Module Harness
     Friend Sub Answering(ByVal action As Action, ByVal ParamArray steps() As Action(Of Form))
         Dim pending As New Queue(Of Action(Of Form))(steps)
         Arm(pending)
-        action()
+        inDialog = True
+        Try
+            action()
+        Finally
+            inDialog = False
+        End Try
         Dim left As Integer = pending.Count
         pending.Clear()
         Assert.Equal(0, left)
