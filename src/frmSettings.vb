@@ -136,6 +136,8 @@ Friend Class frmSettings
         ' twice, the last match wins.
         ItemIndex = 0
 
+        ' Load runs each time the dialog is shown, so both lists are filled afresh.
+        lstSkin.Items.Clear()
         ' File number 1 must be closed before it is reused for the language list.
         FileOpen(1, BHplayer.AppPath & "/Data/Skins/skins.lst", OpenMode.Input)
 
@@ -154,6 +156,7 @@ Friend Class frmSettings
 
         DefaultLanguage = iniConfig.IniReadValue("Player", "Language")
 
+        lstLangs.Items.Clear()
         FileOpen(1, BHplayer.AppPath & "/Data/Languages/langs.lst", OpenMode.Input)
 
             While Not EOF(1)

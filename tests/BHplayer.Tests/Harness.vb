@@ -76,19 +76,6 @@ Friend Module Harness
         Return main
     End Function
 
-    Private inDialog As Boolean
-
-    ''' <summary>
-    ''' An error box that no step expects would wait for a click for ever: it is closed, and the
-    ''' test's own checks then fail.
-    ''' </summary>
-    Private Sub CloseUnexpectedDialogs(ByVal sender As Object, ByVal e As EventArgs)
-        If inDialog Then Return
-        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-            dialog.Close()
-        Next
-    End Sub
-
     ''' <summary>
     ''' Opens the file with the Browse button's dialog.
     ''' </summary>
@@ -114,20 +101,35 @@ Friend Module Harness
         Return condition()
     End Function
 
+    Private pending As New Queue(Of Action(Of Form))
+    Private failure As Exception
+
+    ''' <summary>
+    ''' A dialog that no step is left for, such as an error box, would wait for a click for ever: it
+    ''' is closed, and the test's own checks then fail.
+    ''' </summary>
+    Private Sub CloseUnexpectedDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        If pending.Count > 0 Then Return
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+            dialog.Close()
+        Next
+    End Sub
+
     ''' <summary>
     ''' Runs the action and takes each step in turn on the topmost modal dialog that it opens.
     ''' </summary>
     Friend Sub Answering(ByVal action As Action, ByVal ParamArray steps() As Action(Of Form))
-        Dim pending As New Queue(Of Action(Of Form))(steps)
-        Arm(pending)
-        inDialog = True
+        pending = New Queue(Of Action(Of Form))(steps)
+        failure = Nothing
+        Arm()
+        Dim left As Integer
         Try
             action()
         Finally
-            inDialog = False
+            left = pending.Count
+            pending.Clear()
         End Try
-        Dim left As Integer = pending.Count
-        pending.Clear()
+        Assert.True(failure Is Nothing, If(failure Is Nothing, "", failure.ToString()))
         Assert.Equal(0, left)
     End Sub
 
@@ -135,7 +137,7 @@ Friend Module Harness
     ''' Each step has its own timer, armed before the step runs, because a step that opens another
     ''' dialog does not return until that one closes.
     ''' </summary>
-    Private Sub Arm(ByVal pending As Queue(Of Action(Of Form)))
+    Private Sub Arm()
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
@@ -143,8 +145,13 @@ Friend Module Harness
                                    If dialog Is Nothing OrElse pending.Count = 0 Then Return
                                    timer.Dispose()
                                    Dim nextStep As Action(Of Form) = pending.Dequeue()
-                                   Arm(pending)
-                                   nextStep(dialog)
+                                   Arm()
+                                   Try
+                                       nextStep(dialog)
+                                   Catch problem As Exception
+                                       failure = problem
+                                       pending.Clear()
+                                   End Try
                                End Sub
         timer.Start()
     End Sub

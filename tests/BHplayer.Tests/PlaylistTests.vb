@@ -56,10 +56,11 @@ Public Class PlaylistTests
         ' RandomPlaylist never plays the same item twice in a row when there are others.
         config.IniWriteValue("Player", "RepeatPlaylist", "False")
         config.IniWriteValue("Player", "RandomPlaylist", "True")
-        For round As Integer = 1 To 5
-            Dim before As Integer = playing()
-            Assert.True(PumpUntil(Function() playing() <> before, 3000))
-        Next
+        Dim opened As String() = Told(Sub() Pump(6000)).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(line) line.StartsWith("wmp: open")).ToArray()
         main.cmdStop.PerformClick()
+        Assert.InRange(opened.Length, 4, 7)
+        For round As Integer = 1 To opened.Length - 1
+            Assert.NotEqual(opened(round - 1), opened(round))
+        Next
     End Sub
 End Class

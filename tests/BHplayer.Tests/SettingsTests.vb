@@ -25,8 +25,15 @@ Public Class SettingsTests
         Assert.Equal("(none)", ReadLanguage("Main", "NO_FILE"))
         Assert.NotSame(skin, main.BackgroundImage)
 
-        ' Cancel and the close button close the dialog only when the question is answered Yes.
-        Answering(Sub() FTitle.cmdSettings.PerformClick(), Press("Cancel"), Press("No"), Press("cmdExit"), Press("No"), Press("cmdExit"), Press("Yes"))
+        ' Shown again, it lists each entry once; Cancel and the close button close it only when
+        ' the question is answered Yes.
+        Dim entries As Integer
+        Answering(Sub() FTitle.cmdSettings.PerformClick(),
+                  Sub(dialog)
+                      entries = FSettings.lstSkin.Items.Count + FSettings.lstLangs.Items.Count
+                      Press("Cancel")(dialog)
+                  End Sub, Press("No"), Press("cmdExit"), Press("No"), Press("cmdExit"), Press("Yes"))
+        Assert.Equal(3, entries)
         Assert.False(FSettings.Visible)
     End Sub
 
