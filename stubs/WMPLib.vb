@@ -60,9 +60,9 @@ Namespace WMPLib
         End Property
 
         Public Function getItemInfo(ByVal bstrItemName As String) As String
-            Dim value As String = ""
+            Dim value As String = Nothing
             info.TryGetValue(bstrItemName, value)
-            Return value
+            Return If(value, "")
         End Function
     End Class
 
