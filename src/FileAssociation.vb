@@ -58,7 +58,7 @@ Module FileAssociation
             Dim regKey As RegistryKey
             ' Example: ("mp3", "X", 10) gives .mp3 = "X" with Content Type "Application/X",
             ' X\DefaultIcon = "<AppPath>\Data\Config\bhplayer.dll,10" and X\shell\open\command =
-            ' "<exe> %1".
+            ' "<exe>" "%1", each part quoted so that a path with spaces stays whole.
             regKey = Registry.ClassesRoot.CreateSubKey(Extension)
             regKey.SetValue("", ProperName)
             regKey.SetValue("Content Type", "Application/" & ProperName)
@@ -82,11 +82,13 @@ Module FileAssociation
             '==================================
             'Exe Command Line
             '==================================
-            regKey = Registry.ClassesRoot.CreateSubKey(ProperName & "\shell")
-            regKey = regKey.CreateSubKey("open")
-            regKey = regKey.CreateSubKey("command")
-            regKey.SetValue("", exeLocation & " %1")
+            Dim shellKey As RegistryKey = Registry.ClassesRoot.CreateSubKey(ProperName & "\shell")
+            Dim openKey As RegistryKey = shellKey.CreateSubKey("open")
+            regKey = openKey.CreateSubKey("command")
+            regKey.SetValue("", """" & exeLocation & """ ""%1""")
             regKey.Close()
+            openKey.Close()
+            shellKey.Close()
 
             '==================================
             'Refresh Shell
@@ -126,15 +128,16 @@ Module FileAssociation
     ''' <returns>Description String from Windows Registry (HKey_Classes_Root)</returns>
     Public Function GetProperName(ByVal Extension As String) As String
         Try
-            ' An empty extension, or one with no key, returns "" without error.
+            ' An empty extension, or one with no key or no default value, returns "" without error.
             If Extension.Length > 0 Then
                 If Not Extension.StartsWith(".") Then
                     Extension = "." & Extension
                 End If
-                Dim hKey As RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(Extension)
-                If Not hKey Is Nothing Then
-                    Return hKey.GetValue("").ToString
-                End If
+                Using hKey As RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(Extension)
+                    If Not hKey Is Nothing Then
+                        Return hKey.GetValue("", "").ToString
+                    End If
+                End Using
             End If
             Return ""
         Catch ex As Exception

@@ -387,10 +387,10 @@ passMS:
 				times = dur
 			End If
 			
-			' AndAlso binds tighter than OrElse, so this block runs on the fifth tick only for
-			' zero-duration media, but on every tick while a DVD is available. Setting Value to 5
-			' throws when the duration is under 5, and the silent Catch below then ends the tick.
-			If (timing = 5) AndAlso (scrollTiming.Maximum - scrollTiming.LargeChange + 1 = 0) OrElse FVideo.wmp.dvd.isAvailable("dvd") Then
+			' On the fifth tick the duration is read again for zero-duration media and while a DVD
+			' is available. Setting Value to 5 throws when the duration is under 5, and the silent
+			' Catch below then ends the tick.
+			If (timing = 5) AndAlso ((scrollTiming.Maximum - scrollTiming.LargeChange + 1 = 0) OrElse FVideo.wmp.dvd.isAvailable("dvd")) Then
 				FInfo.GetInfo()
 				lblTiming.Text = "(" & FVideo.wmp.currentMedia.durationString & ")"
 				Dim dur As Integer

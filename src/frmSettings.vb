@@ -107,6 +107,7 @@ Friend Class frmSettings
     Private Sub btnFileTypes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim fileTypes As New frmFileTypes
         fileTypes.ShowDialog()
+        fileTypes.Dispose()
 
     End Sub
 

@@ -15,9 +15,9 @@ Friend Class frmVideo
             ' Only the right button, nButton 2, opens the DVD menu.
             If Not eventArgs.nButton = 2 Then Exit Sub
             If wmp.dvd.isAvailable("dvd") = True Then
-                ' The menu is placed at half the screen mouse coordinates, e.g. a mouse at (800,
-                ' 600) shows it at (400, 300) relative to this form.
-                mnuDVD.Show(Me, New Point(MousePosition.X \ 2, MousePosition.Y \ 2))
+                ' The menu opens at the mouse pointer, whose screen position is turned into one
+                ' relative to this form.
+                mnuDVD.Show(Me, PointToClient(MousePosition))
             End If
 
         Catch

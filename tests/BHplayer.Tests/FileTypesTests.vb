@@ -48,6 +48,7 @@ Public Class FileTypesTests
     Public Sub SaveWritesAndRemovesTheLinksOfTheChangedTypesOnly()
         Start(NewFolder())
         Registry.ClassesRoot.CreateSubKey(".avi").SetValue("", "Another player")
+        Registry.ClassesRoot.CreateSubKey(".wav").SetValue("Content Type", "audio/wav")
         FileAssociation.Associate("mp3", Mp3Kind, 10)
         Dim checkedAtLoad As Integer() = Nothing
 
@@ -66,10 +67,11 @@ Public Class FileTypesTests
         Assert.Equal({wmaKind, wmaKind}, {Kind(".wma"), Kind(".wax")})
         Assert.Equal("Application/" & wmaKind, Registry.ClassesRoot.OpenSubKey(".wma").GetValue("Content Type"))
         Assert.Equal(Instances.AppPath & "\Data\Config\bhplayer.dll,3", Registry.ClassesRoot.OpenSubKey(wmaKind & "\DefaultIcon").GetValue(""))
-        Assert.Equal(GetType(frmMain).Assembly.Location & " %1", Registry.ClassesRoot.OpenSubKey(wmaKind & "\shell\open\command").GetValue(""))
+        Assert.Equal("""" & GetType(frmMain).Assembly.Location & """ ""%1""", Registry.ClassesRoot.OpenSubKey(wmaKind & "\shell\open\command").GetValue(""))
         Assert.Equal("Another player", Kind(".avi"))
         FileAssociation.RemoveAssociation("wma", wmaKind)
         FileAssociation.RemoveAssociation("wax", wmaKind)
         Registry.ClassesRoot.DeleteSubKeyTree(".avi")
+        Registry.ClassesRoot.DeleteSubKeyTree(".wav")
     End Sub
 End Class

@@ -53,8 +53,10 @@ Public Class PanelTests
         Dim disc As String = Path.Combine(folder, "VTS_01_1.VOB")
         File.WriteAllBytes(disc, New Byte(2047) {})
         Browse(main, disc)
+        Cursor.Position = FVideo.PointToScreen(New Point(40, 30))
         Raise(FVideo.wmp, "OnMouseClick", rightClick)
         Assert.True(menu.Visible)
+        Assert.Equal(Cursor.Position, menu.Location)
         Dim told As String = Harness.Told(Sub()
                                               For Each item As ToolStripItem In menu.Items
                                                   item.PerformClick()
@@ -64,6 +66,9 @@ Public Class PanelTests
             Assert.Contains("wmp: dvd " & command & " " & disc, told)
         Next
         menu.Close()
+
+        ' Playing a disc, the counter counts each second.
+        Assert.True(PumpUntil(Function() main.lblHours.Text & main.lblMinutes.Text & main.lblSeconds.Text = "000003", 5000))
 
         FTitle.cmdScreen.PerformClick()
         Assert.False(FVideo.Visible)
