@@ -47,7 +47,7 @@ Module FileAssociation
             'Variables
             '==================================
             'the exe location of this program
-            Dim exeLocation = System.Reflection.Assembly.GetExecutingAssembly.Location.ToString
+            Dim exeLocation = System.Reflection.Assembly.GetExecutingAssembly.Location
 
             'icon patch
             Dim iconPatch As String = Instances.AppPath & "\Data\Config\bhplayer.dll"

@@ -468,12 +468,12 @@ passMS2:
 						' playlist() set timing to 1; zero here becomes 1 at the end of this tick,
 						' so the next tick reloads the new duration.
 						timing = 0
-					ElseIf isList AndAlso FPlaylist.lstPlaylist.SelectedIndex < CInt(FPlaylist.lstPlaylist.Items.Count) - 1 Then
+					ElseIf isList AndAlso FPlaylist.lstPlaylist.SelectedIndex < FPlaylist.lstPlaylist.Items.Count - 1 Then
 						'Goto next file
 						FPlaylist.lstPlaylist.SelectedIndex = FPlaylist.lstPlaylist.SelectedIndex + 1
 						playlist(FPlaylist.lstPlaylist.SelectedIndex)
 						timing = 0
-					ElseIf isList AndAlso iniautoplay.IniReadValue("Player", "RepeatPlaylist") = "True" AndAlso FPlaylist.lstPlaylist.SelectedIndex = CInt(FPlaylist.lstPlaylist.Items.Count) - 1 Then
+					ElseIf isList AndAlso iniautoplay.IniReadValue("Player", "RepeatPlaylist") = "True" AndAlso FPlaylist.lstPlaylist.SelectedIndex = FPlaylist.lstPlaylist.Items.Count - 1 Then
 						'Repeat playlist
 						FPlaylist.lstPlaylist.SelectedIndex = 0
 						playlist(FPlaylist.lstPlaylist.SelectedIndex)

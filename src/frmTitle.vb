@@ -74,11 +74,9 @@ Friend Class frmTitle
  ByVal nShowCmd As Integer) As Integer
 
     Public Sub LaunchApp(ByVal URL As String)
-        Dim lResult As String
-
         ' An empty operation runs the file's default verb; 1 shows the window normally. Empty
         ' strings, not null ones, since Mono's marshalling of a null String argument throws.
-        lResult = ShellExecute(0, "", URL, "", "", 1).ToString()
+        ShellExecute(0, "", URL, "", "", 1)
     End Sub
 
     Private Sub cmdScreen_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
