@@ -10,9 +10,9 @@ Module FileAssociation
 #Region "Variables"
 
     ''' <summary>
-    ''' Equals &amp;H8000000, the shell event for a change in file associations.
+    ''' The shell event for a change in file associations.
     ''' </summary>
-    Private Const SHCNE_ASSOCCHANGED As Integer = 134217728
+    Private Const SHCNE_ASSOCCHANGED As Integer = &H8000000
 
     Private Declare Sub SHChangeNotify Lib "Shell32.dll" _
     (ByVal wEventId As Integer, _
