@@ -49,8 +49,8 @@ Module FileAssociation
             'the exe location of this program
             Dim exeLocation = System.Reflection.Assembly.GetExecutingAssembly.Location
 
-            'icon patch
-            Dim iconPatch As String = Instances.AppPath & "\Data\Config\bhplayer.dll"
+            'icon path
+            Dim iconPath As String = Instances.AppPath & "\Data\Config\bhplayer.dll"
 
             '==================================
             'Create Extension
@@ -75,7 +75,7 @@ Module FileAssociation
             'Add Icon
             '==================================
             regKey = Registry.ClassesRoot.CreateSubKey(ProperName & "\DefaultIcon")
-            regKey.SetValue("", iconPatch & "," & dllIndex.ToString)
+            regKey.SetValue("", iconPath & "," & dllIndex.ToString)
             regKey.Close()
 
 
